@@ -1,0 +1,60 @@
+namespace VeldaNor {
+using System;
+using System.Runtime.InteropServices;
+
+	/// <summary>
+	/// Receives COM events and forwards each one to the delegate stored for it; an event with no
+	/// delegate assigned is dropped without error.
+	/// </summary>
+	[ClassInterface(ClassInterfaceType.None)]
+	[TypeLibType(TypeLibTypeFlags.FHidden)]
+	public sealed class __ActiveRed_SinkHelper : __ActiveRed
+	{
+		/// <summary>
+		/// Zero until a connection is made; holds the connection-point cookie needed to disconnect
+		/// the sink later.
+		/// </summary>
+		public int m_dwCookie;
+		public __ActiveRed_DeviceAvailableChangedEventHandler m_DeviceAvailableChangedDelegate;
+		public __ActiveRed_SendingEventHandler m_SendingDelegate;
+		public __ActiveRed_ReceivingEventHandler m_ReceivingDelegate;
+		public __ActiveRed_ReceivedEventHandler m_ReceivedDelegate;
+
+		internal __ActiveRed_SinkHelper()
+		{
+			m_dwCookie = 0;
+			m_DeviceAvailableChangedDelegate = null;
+			m_SendingDelegate = null;
+			m_ReceivingDelegate = null;
+			m_ReceivedDelegate = null;
+		}
+
+		public void DeviceAvailableChanged()
+		{
+			if (m_DeviceAvailableChangedDelegate != null)
+				m_DeviceAvailableChangedDelegate();
+		}
+
+		/// <summary>
+		/// The ref flag c is passed straight to the handler, so whatever the handler writes there
+		/// goes back to the COM caller.
+		/// </summary>
+		public void Sending(ActiveRedSendFileState a, int b, ref Boolean c)
+		{
+			if (m_SendingDelegate != null)
+				m_SendingDelegate(a, b, ref c);
+		}
+
+		public void Receiving(Boolean a, int b, ref Boolean c)
+		{
+			if (m_ReceivingDelegate != null)
+				m_ReceivingDelegate(a, b, ref c);
+		}
+
+		public void Received(String a, String b, ref Boolean c)
+		{
+			if (m_ReceivedDelegate != null)
+				m_ReceivedDelegate(a, b, ref c);
+		}
+	}
+}
