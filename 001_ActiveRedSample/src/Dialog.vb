@@ -5,7 +5,7 @@
 Friend Class Dialog
 	Inherits System.Windows.Forms.Form
 	
-	Private WithEvents ctrlActiveRed As VeldaNor.clsActiveRed = New VeldaNor.clsActiveRedClass
+	Private WithEvents ctrlActiveRed As VeldaNor.clsActiveRed = CreateObject("VeldaNor.clsActiveRed")
 	
 	
 	Private Sub chkAutoRefresh_CheckStateChanged(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles chkAutoRefresh.CheckStateChanged
@@ -34,7 +34,7 @@ Friend Class Dialog
 	''' </summary>
 	Private Sub cmdExit_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdExit.Click
 		'Wenn gerade noch Verbindungen aktiv, dann abfangen und Verbindungen geregelt beenden
-		If ctrlActiveRed.SendReceiveState <> VeldaNor.ActiveRedSendReceiveState.NONE Then
+		If ctrlActiveRed.SendReceiveState <> VeldaNor.ActiveRedSendReceiveState.arsrs_NONE Then
 			ctrlActiveRed.CancelSendReceive()
 		Else
 			'Programm beenden
@@ -49,7 +49,7 @@ Friend Class Dialog
 		' ignored so one control cannot break the loop.
 		For Each MyTmpControl In Me.Controls
 			Select Case MyTmpControl.Name
-				Case "lblReceiveFileStatus", "cmdCancelReceiveFile", "cmdExit"
+				Case "shpReceiveFileStatus", "cmdCancelReceiveFile", "cmdExit"
 					MyTmpControl.Enabled = True
 				Case Else
 					MyTmpControl.Enabled = False
@@ -66,17 +66,17 @@ Friend Class Dialog
 		'* Auf Dateiempfang warten - DAS DAUERT EINE WELE!!!       *
 		'***********************************************************
 		Select Case ctrlActiveRed.ReceiveFile(True)
-			Case VeldaNor.ActiveRedReceiveFileResult.SUCCESS
+			Case VeldaNor.ActiveRedReceiveFileResult.arrfr_SUCCESS
 				MsgBox("File Received!", MsgBoxStyle.Information + MsgBoxStyle.OKOnly)
-			Case VeldaNor.ActiveRedReceiveFileResult.ERROR_CANCELLED_BY_APP
+			Case VeldaNor.ActiveRedReceiveFileResult.arrfr_CANCEL
 				MsgBox("Receiving progress cancelled by app!", MsgBoxStyle.Exclamation + MsgBoxStyle.OKOnly)
-			Case VeldaNor.ActiveRedReceiveFileResult.ERROR_ALREADY_IN_PROGRESS
+			Case VeldaNor.ActiveRedReceiveFileResult.arrfr_BUSY
 				MsgBox("We are already waiting for a filetransfer or transfer" & "ring a file! Please wait!", MsgBoxStyle.Exclamation + MsgBoxStyle.OKOnly)
-			Case VeldaNor.ActiveRedReceiveFileResult.ERROR_INFRA_NOT_SUPPORTED
+			Case VeldaNor.ActiveRedReceiveFileResult.arrfr_ERRSYSTEM
 				MsgBox("Infrared not supported!", MsgBoxStyle.Critical + MsgBoxStyle.OKOnly)
-			Case VeldaNor.ActiveRedReceiveFileResult.ERROR_INCOMING_NOT_ALLOWED
+			Case VeldaNor.ActiveRedReceiveFileResult.arrfr_ERRNOTCONNECTABLE
 				MsgBox("Incoming connections not allowed on this system!", MsgBoxStyle.Critical + MsgBoxStyle.OKOnly)
-			Case VeldaNor.ActiveRedReceiveFileResult.ERROR_INTERNAL
+			Case VeldaNor.ActiveRedReceiveFileResult.arrfr_INTERNALERROR
 				MsgBox("Error in ActiveRed-Control!", MsgBoxStyle.Critical + MsgBoxStyle.OKOnly)
 			' Other result codes show no message.
 			Case Else 'andere Fehlercodes
@@ -150,23 +150,23 @@ Friend Class Dialog
 		Refresh()
 		
 		Select Case ctrlActiveRed.SendFile(lOriginalFilename, True)
-			Case VeldaNor.ActiveRedSendFileResult.SUCCESS
+			Case VeldaNor.ActiveRedSendFileResult.arsfr_SUCCESS
 				MsgBox("File send!", MsgBoxStyle.Information + MsgBoxStyle.OKOnly)
-			Case VeldaNor.ActiveRedSendFileResult.ERROR_CANCELLED_BY_APP
+			Case VeldaNor.ActiveRedSendFileResult.arsfr_CANCEL
 				MsgBox("Sending progress cancelled by app!", MsgBoxStyle.Exclamation + MsgBoxStyle.OKOnly)
-			Case VeldaNor.ActiveRedSendFileResult.ERROR_CANCELLED_BY_DEVICE
+			Case VeldaNor.ActiveRedSendFileResult.arsfr_CANCELERROR
 				MsgBox("Sending progress cancelled by device!", MsgBoxStyle.Exclamation + MsgBoxStyle.OKOnly)
-			Case VeldaNor.ActiveRedSendFileResult.ERROR_TIMEOUT
+			Case VeldaNor.ActiveRedSendFileResult.arsfr_TIMEOUT
 				MsgBox("Time out! Sending progress cancelled!", MsgBoxStyle.Exclamation + MsgBoxStyle.OKOnly)
-			Case VeldaNor.ActiveRedSendFileResult.ERROR_ALREADY_IN_PROGRESS
+			Case VeldaNor.ActiveRedSendFileResult.arsfr_BUSY
 				MsgBox("We are already waiting for a filetransfer or transfer" & "ring a file! Please wait!", MsgBoxStyle.Exclamation + MsgBoxStyle.OKOnly)
-			Case VeldaNor.ActiveRedSendFileResult.ERROR_INFRA_NOT_SUPPORTED
+			Case VeldaNor.ActiveRedSendFileResult.arsfr_ERRSYSTEM
 				MsgBox("Infrared not supported!", MsgBoxStyle.Critical + MsgBoxStyle.OKOnly)
-			Case VeldaNor.ActiveRedSendFileResult.ERROR_DEVICE_NOT_AVAILABLE
+			Case VeldaNor.ActiveRedSendFileResult.arsfr_ERRNODEVICE
 				MsgBox("No device in range!", MsgBoxStyle.Critical + MsgBoxStyle.OKOnly)
-			Case VeldaNor.ActiveRedSendFileResult.ERROR_FILENAME_NOT_VALID
+			Case VeldaNor.ActiveRedSendFileResult.arsfr_ERRFILE
 				MsgBox("Filename not valid!", MsgBoxStyle.Critical + MsgBoxStyle.OKOnly)
-			Case VeldaNor.ActiveRedSendFileResult.ERROR_INTERNAL
+			Case VeldaNor.ActiveRedSendFileResult.arsfr_INTERNALERROR
 				MsgBox("Error in ActiveRed-Control!", MsgBoxStyle.Critical + MsgBoxStyle.OKOnly)
 			Case Else 'andere Fehlercodes
 		End Select
@@ -230,7 +230,7 @@ Friend Class Dialog
 		'Wenn gerade noch Verbindungen aktiv, dann abfangen und Verbindungen geregelt beenden
 		Dim Cancel As Boolean = eventArgs.Cancel
 		Dim CloseReason As System.Windows.Forms.CloseReason = eventArgs.CloseReason
-		If ctrlActiveRed.SendReceiveState <> VeldaNor.ActiveRedSendReceiveState.NONE Then
+		If ctrlActiveRed.SendReceiveState <> VeldaNor.ActiveRedSendReceiveState.arsrs_NONE Then
 			Beep()
 			Cancel = True
 			eventArgs.Cancel = Cancel
@@ -240,7 +240,7 @@ Friend Class Dialog
 		End If
 	End Sub
 	
-	Private Sub ctrlActiveRed_DeviceAvailableChanged()
+	Private Sub ctrlActiveRed_DeviceAvailableChanged() Handles ctrlActiveRed.DeviceAvailableChanged
 		If Not ctrlActiveRed.DeviceAvailable Then
 			Label1.Text = "NO DEVICE IN RANGE!"
 			Label1.ForeColor = System.Drawing.Color.Red
@@ -250,7 +250,7 @@ Friend Class Dialog
 		End If
 	End Sub
 	
-	Private Sub ctrlActiveRed_Received(ByVal File As String, ByVal OriginalFilename As String, ByRef DeleteFile As Boolean)
+	Private Sub ctrlActiveRed_Received(ByVal File As String, ByVal OriginalFilename As String, ByRef DeleteFile As Boolean) Handles ctrlActiveRed.Received
 		Dim MyText As String
 		MyText = "We successfully received a file.\n\n"
 		MyText = MyText & "Received file:    \t\%\n"
@@ -268,7 +268,7 @@ Friend Class Dialog
 		End If
 	End Sub
 	
-	Private Sub ctrlActiveRed_Receiving(ByVal DeviceInRange As Boolean, ByVal ReceivingTime As Integer, ByRef Cancel As Boolean)
+	Private Sub ctrlActiveRed_Receiving(ByVal DeviceInRange As Boolean, ByVal ReceivingTime As Integer, ByRef Cancel As Boolean) Handles ctrlActiveRed.Receiving
 		Dim lStatusText As String
 		If Not DeviceInRange Then
 			lStatusText = "NO DEVICE... (waiting \% seconds)"
@@ -287,7 +287,7 @@ Friend Class Dialog
 	End Sub
 	
 	
-	Private Sub ctrlActiveRed_Sending(ByVal State As VeldaNor.ActiveRedSendFileState, ByVal PercentComplete As Integer, ByRef Cancel As Boolean)
+	Private Sub ctrlActiveRed_Sending(ByVal State As VeldaNor.ActiveRedSendFileState, ByVal PercentComplete As Integer, ByRef Cancel As Boolean) Handles ctrlActiveRed.Sending
 		Dim lStatusText As String
 		lStatusText = ""
 		
@@ -305,11 +305,11 @@ Friend Class Dialog
 		
 		'PROGRESSBAR: LABEL MIT STATUSTEXT
 		Select Case State
-			Case VeldaNor.ActiveRedSendFileState.INITIALIZE
+			Case VeldaNor.ActiveRedSendFileState.arsfs_PREPARE
 				lStatusText = "initialize..."
-			Case VeldaNor.ActiveRedSendFileState.CONNECTING
+			Case VeldaNor.ActiveRedSendFileState.arsfs_CONNECT
 				lStatusText = "connecting..."
-			Case VeldaNor.ActiveRedSendFileState.SENDING_DATA
+			Case VeldaNor.ActiveRedSendFileState.arsfs_SEND
 				' "\%" is replaced by the number and the trailing "%" stays, so 42 gives
 				' "sending... 42%".
 				lStatusText = Replace("sending... \%%", "\%", PercentComplete.ToString)

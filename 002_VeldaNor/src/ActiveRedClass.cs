@@ -42,5 +42,13 @@ using System.Reflection;
 		[MethodImpl(MethodImplOptions.InternalCall)]
 		[DispId(-552)]
 		public virtual extern void ShowAbout();
+
+		public virtual extern event __ActiveRed_DeviceAvailableChangedEventHandler DeviceAvailableChanged;
+
+		public virtual extern event __ActiveRed_SendingEventHandler Sending;
+
+		public virtual extern event __ActiveRed_ReceivingEventHandler Receiving;
+
+		public virtual extern event __ActiveRed_ReceivedEventHandler Received;
 	}
 }

@@ -458,9 +458,37 @@ namespace VeldaNor
     [System.Reflection.DefaultMember("InfraredAvailable")]
     public interface _clsActiveRed
     {
+        [System.Runtime.InteropServices.DispId(1745027086)]
+        bool AutoRefreshDevice
+        {
+            [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
+            [System.Runtime.InteropServices.DispId(1745027086)]
+            get;
+            [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
+            [System.Runtime.InteropServices.DispId(1745027086)]
+            [param: System.Runtime.InteropServices.In]
+            set;
+        }
+
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
         [System.Runtime.InteropServices.DispId(1610809359)]
         void CancelSendReceive();
+
+        [System.Runtime.InteropServices.DispId(1745027084)]
+        bool DeviceAvailable
+        {
+            [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
+            [System.Runtime.InteropServices.DispId(1745027084)]
+            get;
+        }
+
+        [System.Runtime.InteropServices.DispId(0)]
+        bool InfraredAvailable
+        {
+            [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
+            [System.Runtime.InteropServices.DispId(0)]
+            get;
+        }
 
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
         [System.Runtime.InteropServices.DispId(1610809361)]
@@ -477,13 +505,22 @@ namespace VeldaNor
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
         [System.Runtime.InteropServices.DispId(1610809363)]
         VeldaNor.ActiveRedSendFileResult SendFile([System.Runtime.InteropServices.In] [System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.BStr)] string File, [System.Runtime.InteropServices.In] bool Hide_IR_TaskbarIcon = true);
+
+        [System.Runtime.InteropServices.DispId(1745027092)]
+        VeldaNor.ActiveRedSendReceiveState SendReceiveState
+        {
+            [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
+            [System.Runtime.InteropServices.DispId(1745027092)]
+            get;
+        }
     }
 
     /// <summary>
     /// TypeLibType 2 marks the class as creatable. ClassInterface 0 means no class interface is
     /// generated, so callers reach members only through the implemented interfaces. Only the five
-    /// methods are declared on the class, so properties such as EnableReceiving or LicenseKey have
-    /// to be reached through a typed interface.
+    /// methods, the four properties of _clsActiveRed and the events are declared on the class, so
+    /// properties such as EnableReceiving or LicenseKey have to be reached through a typed
+    /// interface.
     /// </summary>
     [System.Runtime.InteropServices.ComImport]
     [System.Runtime.InteropServices.Guid("8AD5B5E3-1206-4C86-8554-D2E227F4C3D9")]
@@ -498,9 +535,37 @@ namespace VeldaNor
         /// object using the dispatch ID given, which has to stay in line with the _clsActiveRed
         /// declarations.
         /// </summary>
+        [System.Runtime.InteropServices.DispId(1745027086)]
+        public extern virtual bool AutoRefreshDevice
+        {
+            [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
+            [System.Runtime.InteropServices.DispId(1745027086)]
+            get;
+            [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
+            [System.Runtime.InteropServices.DispId(1745027086)]
+            [param: System.Runtime.InteropServices.In]
+            set;
+        }
+
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
         [System.Runtime.InteropServices.DispId(1610809359)]
         public extern virtual void CancelSendReceive();
+
+        [System.Runtime.InteropServices.DispId(1745027084)]
+        public extern virtual bool DeviceAvailable
+        {
+            [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
+            [System.Runtime.InteropServices.DispId(1745027084)]
+            get;
+        }
+
+        [System.Runtime.InteropServices.DispId(0)]
+        public extern virtual bool InfraredAvailable
+        {
+            [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
+            [System.Runtime.InteropServices.DispId(0)]
+            get;
+        }
 
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
         [System.Runtime.InteropServices.DispId(1610809361)]
@@ -517,6 +582,24 @@ namespace VeldaNor
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
         [System.Runtime.InteropServices.DispId(1610809363)]
         public extern virtual VeldaNor.ActiveRedSendFileResult SendFile([System.Runtime.InteropServices.In] [System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.BStr)] string File, [System.Runtime.InteropServices.In] bool Hide_IR_TaskbarIcon = true);
+
+        [System.Runtime.InteropServices.DispId(1745027092)]
+        public extern virtual VeldaNor.ActiveRedSendReceiveState SendReceiveState
+        {
+            [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
+            [System.Runtime.InteropServices.DispId(1745027092)]
+            get;
+        }
+
+        public extern virtual event VeldaNor.__clsActiveRed_PropertyChangedEventHandler PropertyChanged;
+
+        public extern virtual event VeldaNor.__clsActiveRed_DeviceAvailableChangedEventHandler DeviceAvailableChanged;
+
+        public extern virtual event VeldaNor.__clsActiveRed_SendingEventHandler Sending;
+
+        public extern virtual event VeldaNor.__clsActiveRed_ReceivingEventHandler Receiving;
+
+        public extern virtual event VeldaNor.__clsActiveRed_ReceivedEventHandler Received;
     }
 
     /// <summary>
@@ -644,5 +727,55 @@ namespace VeldaNor
             [System.Runtime.InteropServices.DispId(1745027093)]
             get;
         }
+    }
+
+    /// <summary>
+    /// Coclass interface of ActiveRedClass: its default interface together with the events of the
+    /// __ActiveRed source interface.
+    /// </summary>
+    [System.Runtime.InteropServices.ComImport]
+    [System.Runtime.InteropServices.Guid("9211759D-7393-4F63-AF3B-DE9437EEE413")]
+    [System.Runtime.InteropServices.CoClass(typeof(VeldaNor.ActiveRedClass))]
+    public interface ActiveRed : VeldaNor._ActiveRed, VeldaNor.__ActiveRed_Event
+    {
+    }
+
+    /// <summary>
+    /// Managed events of the __ActiveRed source interface, served by __ActiveRed_EventProvider.
+    /// </summary>
+    [System.Runtime.InteropServices.ComEventInterface(typeof(VeldaNor.__ActiveRed), typeof(VeldaNor.__ActiveRed_EventProvider))]
+    [System.Runtime.InteropServices.ComVisible(false)]
+    public interface __ActiveRed_Event
+    {
+        event VeldaNor.__ActiveRed_DeviceAvailableChangedEventHandler DeviceAvailableChanged;
+        event VeldaNor.__ActiveRed_SendingEventHandler Sending;
+        event VeldaNor.__ActiveRed_ReceivingEventHandler Receiving;
+        event VeldaNor.__ActiveRed_ReceivedEventHandler Received;
+    }
+
+    /// <summary>
+    /// Coclass interface of clsActiveRedClass: its default interface together with the events of
+    /// the __clsActiveRed source interface.
+    /// </summary>
+    [System.Runtime.InteropServices.ComImport]
+    [System.Runtime.InteropServices.Guid("F2BA4F3A-5ADA-4D6B-8059-757C7C967B1B")]
+    [System.Runtime.InteropServices.CoClass(typeof(VeldaNor.clsActiveRedClass))]
+    public interface clsActiveRed : VeldaNor._clsActiveRed, VeldaNor.__clsActiveRed_Event
+    {
+    }
+
+    /// <summary>
+    /// Managed events of the __clsActiveRed source interface, served by
+    /// __clsActiveRed_EventProvider.
+    /// </summary>
+    [System.Runtime.InteropServices.ComEventInterface(typeof(VeldaNor.__clsActiveRed), typeof(VeldaNor.__clsActiveRed_EventProvider))]
+    [System.Runtime.InteropServices.ComVisible(false)]
+    public interface __clsActiveRed_Event
+    {
+        event VeldaNor.__clsActiveRed_PropertyChangedEventHandler PropertyChanged;
+        event VeldaNor.__clsActiveRed_DeviceAvailableChangedEventHandler DeviceAvailableChanged;
+        event VeldaNor.__clsActiveRed_SendingEventHandler Sending;
+        event VeldaNor.__clsActiveRed_ReceivingEventHandler Receiving;
+        event VeldaNor.__clsActiveRed_ReceivedEventHandler Received;
     }
 }

@@ -1,0 +1,7 @@
+Namespace My
+	Partial Friend Class MyApplication
+		<Global.System.Diagnostics.DebuggerStepThroughAttribute()> Protected Overrides Sub OnCreateMainForm()
+			Me.MainForm = Global.ActiveRedSample.Dialog
+		End Sub
+	End Class
+End Namespace
