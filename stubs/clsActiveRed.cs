@@ -117,20 +117,21 @@ namespace ActiveRedStub
                 state = ActiveRedSendReceiveState.arsrs_SENDING;
                 cancel = false;
                 string target = Path.Combine(Link, Path.GetFileName(File));
+                string part = target + PartSuffix;
                 try
                 {
-                    ActiveRedSendFileResult result = Send(input, target + PartSuffix);
+                    ActiveRedSendFileResult result = Send(input, part);
                     if (result == ActiveRedSendFileResult.arsfr_SUCCESS)
                     {
                         System.IO.File.Delete(target);
-                        System.IO.File.Move(target + PartSuffix, target);
+                        System.IO.File.Move(part, target);
                     }
                     return result;
                 }
                 finally
                 {
-                    if (System.IO.File.Exists(target + PartSuffix))
-                        System.IO.File.Delete(target + PartSuffix);
+                    if (System.IO.File.Exists(part))
+                        System.IO.File.Delete(part);
                     state = ActiveRedSendReceiveState.arsrs_NONE;
                 }
             }

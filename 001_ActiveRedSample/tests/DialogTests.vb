@@ -11,6 +11,11 @@ Public Class DialogTests
 	Private Const InRange As String = "Device in range. Klick 'Send File...' or 'Receive file...'"
 	Private Const NoDevice As String = "NO DEVICE IN RANGE!"
 
+	' The receive status line shows that ReceiveFile is waiting with the device in range.
+	Private Shared Function Waiting(user As User) As Boolean
+		Return user.Dialog.shpReceiveFileStatus.Text.StartsWith("Device in range...")
+	End Function
+
 	<Theory>
 	<InlineData(True, True, InRange, True)>
 	<InlineData(True, False, NoDevice, True)>
@@ -96,7 +101,7 @@ Public Class DialogTests
 	Sub ReceiveFileTakesAFilePutIntoTheFolder()
 		Using user As New User()
 			Dim received As String = Nothing, content As String = Nothing
-			user.When(Function() user.Dialog.shpReceiveFileStatus.Text.StartsWith("Device in range..."), Sub() File.WriteAllText(Path.Combine(user.Link, "note.txt"), "hello"))
+			user.When(Function() Waiting(user), Sub() File.WriteAllText(Path.Combine(user.Link, "note.txt"), "hello"))
 			user.When(Function() user.Box() IsNot Nothing,
 				Sub()
 					received = User.Text(user.Box()).Split({vbCrLf}, StringSplitOptions.None)(2).Split(vbTab)(1)
@@ -116,7 +121,7 @@ Public Class DialogTests
 	<Fact>
 	Sub CancelWhileReceiving()
 		Using user As New User()
-			user.When(Function() user.Dialog.shpReceiveFileStatus.Text.StartsWith("Device in range..."),
+			user.When(Function() Waiting(user),
 				Sub()
 					Assert.True(user.Dialog.shpReceiveFileStatus.Enabled)
 					user.Dialog.cmdCancelReceiveFile.PerformClick()
@@ -130,7 +135,7 @@ Public Class DialogTests
 	<Fact>
 	Sub ExitCancelsATransferAndClosesWhenIdle()
 		Using user As New User()
-			user.When(Function() user.Dialog.shpReceiveFileStatus.Text.StartsWith("Device in range..."),
+			user.When(Function() Waiting(user),
 				Sub()
 					user.Dialog.Close()
 					Assert.False(user.Dialog.IsDisposed)
