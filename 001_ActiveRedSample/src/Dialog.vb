@@ -121,8 +121,7 @@ Friend Class Dialog
 			End If
 			' Set only once. Later opens keep whatever directory the dialog already holds.
 			If .InitialDirectory = "" Then .InitialDirectory = My.Application.Info.DirectoryPath
-			.ShowDialog()
-			lOriginalFilename = .FileName
+			If .ShowDialog() = Windows.Forms.DialogResult.OK Then lOriginalFilename = .FileName
 		End With
 		
 		' An empty name means no file was picked. This exits before any control is disabled, so

@@ -64,6 +64,11 @@ Public Class DialogTests
 				user.Answer("OK")
 				user.Dialog.cmdSendFile.PerformClick()
 			Next
+			' Cancel in the file dialog sends nothing, not the file chosen last time; a message box
+			' of a send would be answered and noted.
+			user.Choose(Nothing)
+			user.Answer("OK")
+			user.Dialog.cmdSendFile.PerformClick()
 			Assert.Equal({"File send!", "File send!"}, user.Messages)
 			Assert.Equal(File.ReadAllBytes(photo), File.ReadAllBytes(Path.Combine(user.Link, "photo.jpg")))
 			Assert.Equal("la la la", File.ReadAllText(Path.Combine(user.Link, "song.mp3")))

@@ -44,11 +44,18 @@ Friend NotInheritable Class User
 			End Sub)
 	End Sub
 
-	''' <summary>Types the name into the file dialog and opens it; vanish deletes the file then.</summary>
+	''' <summary>
+	''' Types the name into the file dialog and opens it; vanish deletes the file then. With no
+	''' name, it presses Cancel.
+	''' </summary>
 	Public Sub Choose(file As String, Optional vanish As Boolean = False)
 		[When](Function() Modal("DialogForm") IsNot Nothing,
 			Sub()
 				Dim chooser = Modal("DialogForm")
+				If file Is Nothing Then
+					Click(chooser, "Cancel")
+					Return
+				End If
 				chooser.ActiveControl.Text = file
 				Click(chooser, "Open")
 				If vanish Then IO.File.Delete(file)
