@@ -1,14 +1,14 @@
 namespace VeldaNor
 {
     /// <summary>
-    /// TypeLibType 16 marks the interface hidden. Without an InterfaceType attribute, a ComImport
+    /// FHidden marks the interface hidden. Without an InterfaceType attribute, a ComImport
     /// interface is treated as dual, so member order and dispatch IDs both have to match the
     /// component's type library.
     /// </summary>
     [System.Runtime.InteropServices.ComImport]
     [System.Reflection.DefaultMember("InfraredAvailable")]
     [System.Runtime.InteropServices.Guid("57431705-4399-4F50-B580-2629960754A1")]
-    [System.Runtime.InteropServices.TypeLibType((short)16)]
+    [System.Runtime.InteropServices.TypeLibType(System.Runtime.InteropServices.TypeLibTypeFlags.FHidden)]
     public interface ActiveRed___v0
     {
         /// <summary>
@@ -86,17 +86,17 @@ namespace VeldaNor
         [System.Runtime.InteropServices.DispId(1745027081)]
         string LicenseKey
         {
-            // TypeLibFunc 1024 marks the accessor non-browsable, so it is hidden from property
+            // FNonBrowsable marks the accessor non-browsable, so it is hidden from property
             // browsers but can still be called. The same property on clsActiveRed___v0 carries no
             // such flag.
             [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
-            [System.Runtime.InteropServices.TypeLibFunc((short)1024)]
+            [System.Runtime.InteropServices.TypeLibFunc(System.Runtime.InteropServices.TypeLibFuncFlags.FNonBrowsable)]
             [System.Runtime.InteropServices.DispId(1745027081)]
             [return: System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.BStr)]
             get;
             [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
             [System.Runtime.InteropServices.DispId(1745027081)]
-            [System.Runtime.InteropServices.TypeLibFunc((short)1024)]
+            [System.Runtime.InteropServices.TypeLibFunc(System.Runtime.InteropServices.TypeLibFuncFlags.FNonBrowsable)]
             [param: System.Runtime.InteropServices.In]
             [param: System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.BStr)]
             set;
@@ -167,7 +167,7 @@ namespace VeldaNor
     [System.Runtime.InteropServices.ComImport]
     [System.Reflection.DefaultMember("InfraredAvailable")]
     [System.Runtime.InteropServices.Guid("36F743BD-71DE-456F-BE97-F43AA990ACC8")]
-    [System.Runtime.InteropServices.TypeLibType((short)16)]
+    [System.Runtime.InteropServices.TypeLibType(System.Runtime.InteropServices.TypeLibTypeFlags.FHidden)]
     public interface ActiveRed___v1
     {
         [System.Runtime.InteropServices.DispId(1745027085)]
@@ -231,11 +231,11 @@ namespace VeldaNor
         {
             [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
             [System.Runtime.InteropServices.DispId(1745027081)]
-            [System.Runtime.InteropServices.TypeLibFunc((short)1024)]
+            [System.Runtime.InteropServices.TypeLibFunc(System.Runtime.InteropServices.TypeLibFuncFlags.FNonBrowsable)]
             [return: System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.BStr)]
             get;
             [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
-            [System.Runtime.InteropServices.TypeLibFunc((short)1024)]
+            [System.Runtime.InteropServices.TypeLibFunc(System.Runtime.InteropServices.TypeLibFuncFlags.FNonBrowsable)]
             [System.Runtime.InteropServices.DispId(1745027081)]
             [param: System.Runtime.InteropServices.In]
             [param: System.Runtime.InteropServices.MarshalAs(System.Runtime.InteropServices.UnmanagedType.BStr)]
@@ -280,13 +280,13 @@ namespace VeldaNor
     }
 
     /// <summary>
-    /// TypeLibType 4304 marks this interface dispatchable, non-extensible, dual and hidden. As a
+    /// These flags mark this interface dispatchable, non-extensible, dual and hidden. As a
     /// dual ComImport interface it is also called through its vtable, so the member order here must
     /// match the component's slot order. Reordering, inserting or removing a member shifts every
     /// later call onto the wrong slot.
     /// </summary>
     [System.Runtime.InteropServices.ComImport]
-    [System.Runtime.InteropServices.TypeLibType((short)4304)]
+    [System.Runtime.InteropServices.TypeLibType(System.Runtime.InteropServices.TypeLibTypeFlags.FHidden | System.Runtime.InteropServices.TypeLibTypeFlags.FDual | System.Runtime.InteropServices.TypeLibTypeFlags.FNonExtensible | System.Runtime.InteropServices.TypeLibTypeFlags.FDispatchable)]
     [System.Reflection.DefaultMember("InfraredAvailable")]
     [System.Runtime.InteropServices.Guid("9211759D-7393-4F63-AF3B-DE9437EEE413")]
     public interface _ActiveRed
@@ -322,8 +322,8 @@ namespace VeldaNor
     /// an ID silently stops that event from reaching managed code.
     /// </summary>
     [System.Runtime.InteropServices.ComImport]
-    [System.Runtime.InteropServices.InterfaceType((short)2)]
-    [System.Runtime.InteropServices.TypeLibType((short)4240)]
+    [System.Runtime.InteropServices.InterfaceType(System.Runtime.InteropServices.ComInterfaceType.InterfaceIsIDispatch)]
+    [System.Runtime.InteropServices.TypeLibType(System.Runtime.InteropServices.TypeLibTypeFlags.FHidden | System.Runtime.InteropServices.TypeLibTypeFlags.FNonExtensible | System.Runtime.InteropServices.TypeLibTypeFlags.FDispatchable)]
     [System.Runtime.InteropServices.Guid("92A0252A-C238-40E8-8AEE-1F1FF40F2904")]
     public interface __ActiveRed
     {
@@ -389,8 +389,8 @@ namespace VeldaNor
     /// and Received each up by one. The two event interfaces cannot stand in for each other.
     /// </summary>
     [System.Runtime.InteropServices.ComImport]
-    [System.Runtime.InteropServices.InterfaceType((short)2)]
-    [System.Runtime.InteropServices.TypeLibType((short)4240)]
+    [System.Runtime.InteropServices.InterfaceType(System.Runtime.InteropServices.ComInterfaceType.InterfaceIsIDispatch)]
+    [System.Runtime.InteropServices.TypeLibType(System.Runtime.InteropServices.TypeLibTypeFlags.FHidden | System.Runtime.InteropServices.TypeLibTypeFlags.FNonExtensible | System.Runtime.InteropServices.TypeLibTypeFlags.FDispatchable)]
     [System.Runtime.InteropServices.Guid("6C835248-884D-473A-81D6-226D4115F7FA")]
     public interface __clsActiveRed
     {
@@ -453,7 +453,7 @@ namespace VeldaNor
     /// sent to an object of the other kind.
     /// </summary>
     [System.Runtime.InteropServices.ComImport]
-    [System.Runtime.InteropServices.TypeLibType((short)4304)]
+    [System.Runtime.InteropServices.TypeLibType(System.Runtime.InteropServices.TypeLibTypeFlags.FHidden | System.Runtime.InteropServices.TypeLibTypeFlags.FDual | System.Runtime.InteropServices.TypeLibTypeFlags.FNonExtensible | System.Runtime.InteropServices.TypeLibTypeFlags.FDispatchable)]
     [System.Runtime.InteropServices.Guid("F2BA4F3A-5ADA-4D6B-8059-757C7C967B1B")]
     [System.Reflection.DefaultMember("InfraredAvailable")]
     public interface _clsActiveRed
@@ -516,7 +516,7 @@ namespace VeldaNor
     }
 
     /// <summary>
-    /// TypeLibType 2 marks the class as creatable. ClassInterface 0 means no class interface is
+    /// FCanCreate marks the class as creatable. ClassInterfaceType.None means no class interface is
     /// generated, so callers reach members only through the implemented interfaces. Only the five
     /// methods, the four properties of _clsActiveRed and the events are declared on the class, so
     /// properties such as EnableReceiving or LicenseKey have to be reached through a typed
@@ -525,8 +525,8 @@ namespace VeldaNor
     [System.Runtime.InteropServices.ComImport]
     [System.Runtime.InteropServices.Guid("8AD5B5E3-1206-4C86-8554-D2E227F4C3D9")]
     [System.Reflection.DefaultMember("InfraredAvailable")]
-    [System.Runtime.InteropServices.TypeLibType((short)2)]
-    [System.Runtime.InteropServices.ClassInterface((short)0)]
+    [System.Runtime.InteropServices.TypeLibType(System.Runtime.InteropServices.TypeLibTypeFlags.FCanCreate)]
+    [System.Runtime.InteropServices.ClassInterface(System.Runtime.InteropServices.ClassInterfaceType.None)]
     [System.Runtime.InteropServices.ComSourceInterfaces("VeldaNor.__clsActiveRed\0\0")]
     public class clsActiveRedClass : VeldaNor._clsActiveRed, VeldaNor.clsActiveRed, VeldaNor.__clsActiveRed_Event
     {
@@ -608,7 +608,7 @@ namespace VeldaNor
     /// moves down to 1745027082.
     /// </summary>
     [System.Runtime.InteropServices.ComImport]
-    [System.Runtime.InteropServices.TypeLibType((short)16)]
+    [System.Runtime.InteropServices.TypeLibType(System.Runtime.InteropServices.TypeLibTypeFlags.FHidden)]
     [System.Reflection.DefaultMember("InfraredAvailable")]
     [System.Runtime.InteropServices.Guid("B355E11A-C3DC-47D7-8B60-D4EC6D699904")]
     public interface clsActiveRed___v0
