@@ -33,11 +33,11 @@ namespace VeldaNor
             // Interface ID of the outgoing event interface that this provider connects to. It must
             // match a connection point of the source, or FindConnectionPoint throws a
             // COMException.
-            System.Guid iid = new System.Guid(new byte[] { 42, 37, 160, 146, 56, 194, 232, 64, 138, 238, 31, 31, 244, 15, 41, 4 });
+            System.Guid iid = typeof(VeldaNor.__ActiveRed).GUID;
             // If this throws, it leaves the add method before any sink is advised, and
             // m_ConnectionPoint stays null so the next add tries Init again.
             m_ConnectionPointContainer.FindConnectionPoint( ref iid, out pConnectionPoint);
-            m_ConnectionPoint = ((System.Runtime.InteropServices.ComTypes.IConnectionPoint) (pConnectionPoint));
+            m_ConnectionPoint = pConnectionPoint;
             // Create the ArrayList
             m_aEventSinkHelpers = new System.Collections.ArrayList();
         }
@@ -88,18 +88,18 @@ namespace VeldaNor
                     int count = m_aEventSinkHelpers.Count;
                     for (int i = 0; i < count; i++)
                     {
-                        __ActiveRed_SinkHelper EventSink = ((__ActiveRed_SinkHelper) (m_aEventSinkHelpers[i]));
+                        __ActiveRed_SinkHelper EventSink = (__ActiveRed_SinkHelper) m_aEventSinkHelpers[i];
                         // Sinks added for other events leave this delegate null and are skipped.
                         // Delegate Equals compares target and method, so a separately created
                         // delegate for the same method and target still matches.
-                        if ((((EventSink.m_DeviceAvailableChangedDelegate != null) && EventSink.m_DeviceAvailableChangedDelegate.Equals(eventHandler)) == true))
+                        if (EventSink.m_DeviceAvailableChangedDelegate != null && EventSink.m_DeviceAvailableChangedDelegate.Equals(eventHandler))
                         {
                             // Remove this one from the list
                             m_aEventSinkHelpers.RemoveAt(i);
                             // Unadvise
                             m_ConnectionPoint.Unadvise( EventSink.m_dwCookie );
                             // count was read before RemoveAt, so 1 means the list is now empty.
-                            if ((count == 1))
+                            if (count == 1)
                             {
                                 // There are no more event handlers so remove the ConnectionPoint reference
                                 System.Runtime.InteropServices.Marshal.ReleaseComObject(m_ConnectionPoint);
@@ -162,15 +162,15 @@ namespace VeldaNor
                     int count = m_aEventSinkHelpers.Count;
                     for (int i = 0; i < count; i++)
                     {
-                        __ActiveRed_SinkHelper EventSink = ((__ActiveRed_SinkHelper) (m_aEventSinkHelpers[i]));
+                        __ActiveRed_SinkHelper EventSink = (__ActiveRed_SinkHelper) m_aEventSinkHelpers[i];
                         // Only sinks created by add_Sending have this field set.
-                        if ((((EventSink.m_SendingDelegate != null) && EventSink.m_SendingDelegate.Equals(eventHandler)) == true))
+                        if (EventSink.m_SendingDelegate != null && EventSink.m_SendingDelegate.Equals(eventHandler))
                         {
                             // Remove this one from the list
                             m_aEventSinkHelpers.RemoveAt(i);
                             // Unadvise
                             m_ConnectionPoint.Unadvise( EventSink.m_dwCookie );
-                            if ((count == 1))
+                            if (count == 1)
                             {
                                 // There are no more event handlers so remove the ConnectionPoint reference
                                 System.Runtime.InteropServices.Marshal.ReleaseComObject(m_ConnectionPoint);
@@ -229,14 +229,14 @@ namespace VeldaNor
                     int count = m_aEventSinkHelpers.Count;
                     for (int i = 0; i < count; i++)
                     {
-                        __ActiveRed_SinkHelper EventSink = ((__ActiveRed_SinkHelper) (m_aEventSinkHelpers[i]));
-                        if ((((EventSink.m_ReceivingDelegate != null) && EventSink.m_ReceivingDelegate.Equals(eventHandler)) == true))
+                        __ActiveRed_SinkHelper EventSink = (__ActiveRed_SinkHelper) m_aEventSinkHelpers[i];
+                        if (EventSink.m_ReceivingDelegate != null && EventSink.m_ReceivingDelegate.Equals(eventHandler))
                         {
                             // Remove this one from the list
                             m_aEventSinkHelpers.RemoveAt(i);
                             // Unadvise
                             m_ConnectionPoint.Unadvise( EventSink.m_dwCookie );
-                            if ((count == 1))
+                            if (count == 1)
                             {
                                 // There are no more event handlers so remove the ConnectionPoint reference
                                 System.Runtime.InteropServices.Marshal.ReleaseComObject(m_ConnectionPoint);
@@ -294,8 +294,8 @@ namespace VeldaNor
                     int count = m_aEventSinkHelpers.Count;
                     for (int i = 0; i < count; i++)
                     {
-                        __ActiveRed_SinkHelper EventSink = ((__ActiveRed_SinkHelper) (m_aEventSinkHelpers[i]));
-                        if ((((EventSink.m_ReceivedDelegate != null) && EventSink.m_ReceivedDelegate.Equals(eventHandler)) == true))
+                        __ActiveRed_SinkHelper EventSink = (__ActiveRed_SinkHelper) m_aEventSinkHelpers[i];
+                        if (EventSink.m_ReceivedDelegate != null && EventSink.m_ReceivedDelegate.Equals(eventHandler))
                         {
                             // Remove this one from the list
                             m_aEventSinkHelpers.RemoveAt(i);
@@ -303,7 +303,7 @@ namespace VeldaNor
                             m_ConnectionPoint.Unadvise( EventSink.m_dwCookie );
                             // Sinks for every event kind share one list, so the connection point
                             // is released only when the last sink of any kind goes.
-                            if ((count == 1))
+                            if (count == 1)
                             {
                                 // There are no more event handlers so remove the ConnectionPoint reference
                                 System.Runtime.InteropServices.Marshal.ReleaseComObject(m_ConnectionPoint);
@@ -326,7 +326,7 @@ namespace VeldaNor
         /// </summary>
         public __ActiveRed_EventProvider(object pConnectionPointContainer)
         {
-            m_ConnectionPointContainer = ((System.Runtime.InteropServices.ComTypes.IConnectionPointContainer) (pConnectionPointContainer));
+            m_ConnectionPointContainer = (System.Runtime.InteropServices.ComTypes.IConnectionPointContainer) pConnectionPointContainer;
         }
         
         /// <summary>
@@ -360,9 +360,9 @@ namespace VeldaNor
             System.Runtime.InteropServices.ComTypes.IConnectionPoint pConnectionPoint = null;
             // Interface ID of this provider's outgoing event interface. It differs from the one in
             // __ActiveRed_EventProvider, so the two providers advise separate connection points.
-            System.Guid iid = new System.Guid(new byte[] { 72, 82, 131, 108, 77, 136, 58, 71, 129, 214, 34, 109, 65, 21, 247, 250 });
+            System.Guid iid = typeof(VeldaNor.__clsActiveRed).GUID;
             m_ConnectionPointContainer.FindConnectionPoint( ref iid, out pConnectionPoint);
-            m_ConnectionPoint = ((System.Runtime.InteropServices.ComTypes.IConnectionPoint) (pConnectionPoint));
+            m_ConnectionPoint = pConnectionPoint;
             // Create the ArrayList
             m_aEventSinkHelpers = new System.Collections.ArrayList();
         }
@@ -408,8 +408,8 @@ namespace VeldaNor
                     int count = m_aEventSinkHelpers.Count;
                     for (int i = 0; i < count; i++)
                     {
-                        __clsActiveRed_SinkHelper EventSink = ((__clsActiveRed_SinkHelper) (m_aEventSinkHelpers[i]));
-                        if ((((EventSink.m_PropertyChangedDelegate != null) && EventSink.m_PropertyChangedDelegate.Equals(eventHandler)) == true))
+                        __clsActiveRed_SinkHelper EventSink = (__clsActiveRed_SinkHelper) m_aEventSinkHelpers[i];
+                        if (EventSink.m_PropertyChangedDelegate != null && EventSink.m_PropertyChangedDelegate.Equals(eventHandler))
                         {
                             // Remove this one from the list
                             m_aEventSinkHelpers.RemoveAt(i);
@@ -417,7 +417,7 @@ namespace VeldaNor
                             m_ConnectionPoint.Unadvise( EventSink.m_dwCookie );
                             // count was read before RemoveAt, so 1 means this removal emptied the
                             // shared list.
-                            if ((count == 1))
+                            if (count == 1)
                             {
                                 // There are no more event handlers so remove the ConnectionPoint reference
                                 System.Runtime.InteropServices.Marshal.ReleaseComObject(m_ConnectionPoint);
@@ -477,14 +477,14 @@ namespace VeldaNor
                     int count = m_aEventSinkHelpers.Count;
                     for (int i = 0; i < count; i++)
                     {
-                        __clsActiveRed_SinkHelper EventSink = ((__clsActiveRed_SinkHelper) (m_aEventSinkHelpers[i]));
-                        if ((((EventSink.m_DeviceAvailableChangedDelegate != null) && EventSink.m_DeviceAvailableChangedDelegate.Equals(eventHandler)) == true))
+                        __clsActiveRed_SinkHelper EventSink = (__clsActiveRed_SinkHelper) m_aEventSinkHelpers[i];
+                        if (EventSink.m_DeviceAvailableChangedDelegate != null && EventSink.m_DeviceAvailableChangedDelegate.Equals(eventHandler))
                         {
                             // Remove this one from the list
                             m_aEventSinkHelpers.RemoveAt(i);
                             // Unadvise
                             m_ConnectionPoint.Unadvise( EventSink.m_dwCookie );
-                            if ((count == 1))
+                            if (count == 1)
                             {
                                 // There are no more event handlers so remove the ConnectionPoint reference
                                 System.Runtime.InteropServices.Marshal.ReleaseComObject(m_ConnectionPoint);
@@ -541,14 +541,14 @@ namespace VeldaNor
                     int count = m_aEventSinkHelpers.Count;
                     for (int i = 0; i < count; i++)
                     {
-                        __clsActiveRed_SinkHelper EventSink = ((__clsActiveRed_SinkHelper) (m_aEventSinkHelpers[i]));
-                        if ((((EventSink.m_SendingDelegate != null) && EventSink.m_SendingDelegate.Equals(eventHandler)) == true))
+                        __clsActiveRed_SinkHelper EventSink = (__clsActiveRed_SinkHelper) m_aEventSinkHelpers[i];
+                        if (EventSink.m_SendingDelegate != null && EventSink.m_SendingDelegate.Equals(eventHandler))
                         {
                             // Remove this one from the list
                             m_aEventSinkHelpers.RemoveAt(i);
                             // Unadvise
                             m_ConnectionPoint.Unadvise( EventSink.m_dwCookie );
-                            if ((count == 1))
+                            if (count == 1)
                             {
                                 // There are no more event handlers so remove the ConnectionPoint reference
                                 System.Runtime.InteropServices.Marshal.ReleaseComObject(m_ConnectionPoint);
@@ -606,14 +606,14 @@ namespace VeldaNor
                     int count = m_aEventSinkHelpers.Count;
                     for (int i = 0; i < count; i++)
                     {
-                        __clsActiveRed_SinkHelper EventSink = ((__clsActiveRed_SinkHelper) (m_aEventSinkHelpers[i]));
-                        if ((((EventSink.m_ReceivingDelegate != null) && EventSink.m_ReceivingDelegate.Equals(eventHandler)) == true))
+                        __clsActiveRed_SinkHelper EventSink = (__clsActiveRed_SinkHelper) m_aEventSinkHelpers[i];
+                        if (EventSink.m_ReceivingDelegate != null && EventSink.m_ReceivingDelegate.Equals(eventHandler))
                         {
                             // Remove this one from the list
                             m_aEventSinkHelpers.RemoveAt(i);
                             // Unadvise
                             m_ConnectionPoint.Unadvise( EventSink.m_dwCookie );
-                            if ((count == 1))
+                            if (count == 1)
                             {
                                 // There are no more event handlers so remove the ConnectionPoint reference
                                 System.Runtime.InteropServices.Marshal.ReleaseComObject(m_ConnectionPoint);
@@ -670,14 +670,14 @@ namespace VeldaNor
                     int count = m_aEventSinkHelpers.Count;
                     for (int i = 0; i < count; i++)
                     {
-                        __clsActiveRed_SinkHelper EventSink = ((__clsActiveRed_SinkHelper) (m_aEventSinkHelpers[i]));
-                        if ((((EventSink.m_ReceivedDelegate != null) && EventSink.m_ReceivedDelegate.Equals(eventHandler)) == true))
+                        __clsActiveRed_SinkHelper EventSink = (__clsActiveRed_SinkHelper) m_aEventSinkHelpers[i];
+                        if (EventSink.m_ReceivedDelegate != null && EventSink.m_ReceivedDelegate.Equals(eventHandler))
                         {
                             // Remove this one from the list
                             m_aEventSinkHelpers.RemoveAt(i);
                             // Unadvise
                             m_ConnectionPoint.Unadvise( EventSink.m_dwCookie );
-                            if ((count == 1))
+                            if (count == 1)
                             {
                                 // There are no more event handlers so remove the ConnectionPoint reference
                                 System.Runtime.InteropServices.Marshal.ReleaseComObject(m_ConnectionPoint);
@@ -702,7 +702,7 @@ namespace VeldaNor
         /// </summary>
         public __clsActiveRed_EventProvider(object pConnectionPointContainer)
         {
-            m_ConnectionPointContainer = ((System.Runtime.InteropServices.ComTypes.IConnectionPointContainer) (pConnectionPointContainer));
+            m_ConnectionPointContainer = (System.Runtime.InteropServices.ComTypes.IConnectionPointContainer) pConnectionPointContainer;
         }
         
         public void Dispose()
