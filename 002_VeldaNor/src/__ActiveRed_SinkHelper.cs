@@ -36,25 +36,25 @@ using System.Runtime.InteropServices;
 		}
 
 		/// <summary>
-		/// The ref flag c is passed straight to the handler, so whatever the handler writes there
+		/// The ref flag Cancel is passed straight to the handler, so whatever the handler writes there
 		/// goes back to the COM caller.
 		/// </summary>
-		public void Sending(ActiveRedSendFileState a, int b, ref Boolean c)
+		public void Sending(ActiveRedSendFileState State, int PercentComplete, ref Boolean Cancel)
 		{
 			if (m_SendingDelegate != null)
-				m_SendingDelegate(a, b, ref c);
+				m_SendingDelegate(State, PercentComplete, ref Cancel);
 		}
 
-		public void Receiving(Boolean a, int b, ref Boolean c)
+		public void Receiving(Boolean DeviceInRange, int ReceivingTime, ref Boolean Cancel)
 		{
 			if (m_ReceivingDelegate != null)
-				m_ReceivingDelegate(a, b, ref c);
+				m_ReceivingDelegate(DeviceInRange, ReceivingTime, ref Cancel);
 		}
 
-		public void Received(String a, String b, ref Boolean c)
+		public void Received(String File, String OriginalFilename, ref Boolean DeleteFile)
 		{
 			if (m_ReceivedDelegate != null)
-				m_ReceivedDelegate(a, b, ref c);
+				m_ReceivedDelegate(File, OriginalFilename, ref DeleteFile);
 		}
 	}
 }

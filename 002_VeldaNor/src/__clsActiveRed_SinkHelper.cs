@@ -31,10 +31,10 @@ using System.Runtime.InteropServices;
 			m_ReceivedDelegate = null;
 		}
 
-		public void PropertyChanged(String a)
+		public void PropertyChanged(String Property)
 		{
 			if (m_PropertyChangedDelegate != null)
-				m_PropertyChangedDelegate(a);
+				m_PropertyChangedDelegate(Property);
 		}
 
 		public void DeviceAvailableChanged()
@@ -43,26 +43,26 @@ using System.Runtime.InteropServices;
 				m_DeviceAvailableChangedDelegate();
 		}
 
-		public void Sending(ActiveRedSendFileState a, int b, ref Boolean c)
+		public void Sending(ActiveRedSendFileState State, int PercentComplete, ref Boolean Cancel)
 		{
 			if (m_SendingDelegate != null)
-				m_SendingDelegate(a, b, ref c);
+				m_SendingDelegate(State, PercentComplete, ref Cancel);
 		}
 
-		public void Receiving(Boolean a, int b, ref Boolean c)
+		public void Receiving(Boolean DeviceInRange, int ReceivingTime, ref Boolean Cancel)
 		{
 			if (m_ReceivingDelegate != null)
-				m_ReceivingDelegate(a, b, ref c);
+				m_ReceivingDelegate(DeviceInRange, ReceivingTime, ref Cancel);
 		}
 
 		/// <summary>
-		/// Both strings and the ref flag pass through unchanged; a value the handler assigns to c
-		/// is returned to the COM caller.
+		/// Both strings and the ref flag pass through unchanged; a value the handler assigns to
+		/// DeleteFile is returned to the COM caller.
 		/// </summary>
-		public void Received(String a, String b, ref Boolean c)
+		public void Received(String File, String OriginalFilename, ref Boolean DeleteFile)
 		{
 			if (m_ReceivedDelegate != null)
-				m_ReceivedDelegate(a, b, ref c);
+				m_ReceivedDelegate(File, OriginalFilename, ref DeleteFile);
 		}
 	}
 }
