@@ -98,8 +98,7 @@ Friend Class Dialog
 	
 	Private Sub cmdRefreshDevice_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdRefreshDevice.Click
 		'Gerät aktualisieren udn MINIMALE DLL-INITIALISIERUNG!
-		Dim Ret As Boolean
-		Ret = ctrlActiveRed.RefreshDevice
+		ctrlActiveRed.RefreshDevice()
 	End Sub
 	
 	Private Sub cmdSendFile_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdSendFile.Click
@@ -228,7 +227,6 @@ Friend Class Dialog
 	Private Sub Dialog_FormClosing(ByVal eventSender As System.Object, ByVal eventArgs As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
 		'Wenn gerade noch Verbindungen aktiv, dann abfangen und Verbindungen geregelt beenden
 		Dim Cancel As Boolean = eventArgs.Cancel
-		Dim CloseReason As System.Windows.Forms.CloseReason = eventArgs.CloseReason
 		If ctrlActiveRed.SendReceiveState <> VeldaNor.ActiveRedSendReceiveState.arsrs_NONE Then
 			Beep()
 			Cancel = True
