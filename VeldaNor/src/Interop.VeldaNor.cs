@@ -395,7 +395,7 @@ namespace VeldaNor
     public interface __clsActiveRed
     {
         /// <summary>
-        /// PropertyChanged passes the property name as a BSTR. The shown code defines no set of
+        /// PropertyChanged passes the property name as a BSTR. This library defines no set of
         /// names, so handlers should tolerate unexpected values.
         /// </summary>
         [System.Runtime.CompilerServices.MethodImpl(System.Runtime.CompilerServices.MethodImplOptions.PreserveSig | System.Runtime.CompilerServices.MethodImplOptions.InternalCall)]
